@@ -37,7 +37,7 @@ Friend Class AVC
         Dim th32ParentProcessID As Integer
         Dim pcPriClassBase As Integer
         Dim dwFlags As Integer
-        Dim szExeFile() As Char
+        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=260)> Dim szExeFile() As Char
     End Structure
 
     Private Structure STARTUPINFO

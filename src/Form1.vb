@@ -334,12 +334,12 @@ Friend Class Form1
         ' "C:\Clips\movie.avi".
         AViFile = Mid(CD1Open.FileName, 1, Len(CD1Open.FileName) - 4) & ExtentionName
         AVC1.SourceFile = Text1.Text
-        ' Only the file name after the last backslash is kept and appended to Text2 with no
-        ' separator added, so Text2 must end in a backslash, as the default set in Form1_Load
+        ' Only the file name after the last backslash or slash is kept and appended to Text2 with
+        ' no separator added, so Text2 must end in a backslash, as the default set in Form1_Load
         ' does. For example, "C:\App\Media\" plus "movie.avi" gives "C:\App\Media\movie.avi". The
         ' name comes from CD1Open.FileName while the source comes from Text1; they agree because
         ' Command2_Click sets both from the same dialog.
-        AVC1.DestFile = Text2.Text & Split(AViFile, "\")(UBound(Split(AViFile, "\")))
+        AVC1.DestFile = Text2.Text & Mid(AViFile, InStrRev(Replace(AViFile, "/", "\"), "\") + 1)
         AVC1.ConvertMedia(True)
     End Sub
     Private Sub Command2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command2.Click
@@ -353,9 +353,9 @@ Friend Class Form1
         Text1.ReadOnly = False
         Text1.Text = CD1Open.FileName
         Text1.ReadOnly = True
-        ' Only the part after the last backslash is shown, so "C:\Clips\movie.flv" displays
-        ' "Loaded movie.flv".
-        Label9.Text = "Loaded " & Split(CD1Open.FileName, "\")(UBound(Split(CD1Open.FileName, "\")))
+        ' Only the part after the last backslash or slash is shown, so "C:\Clips\movie.flv" and
+        ' "/clips/movie.flv" display "Loaded movie.flv".
+        Label9.Text = "Loaded " & Mid(CD1Open.FileName, InStrRev(Replace(CD1Open.FileName, "/", "\"), "\") + 1)
     End Sub
     Private Sub Form1_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
@@ -794,14 +794,14 @@ Friend Class Form1
     End Sub
 
     ''' <summary>
-    ''' This starts another copy of the program by its file name, resolved from the current
-    ''' directory and the search path. When the file cannot be found the error is caught and shown.
+    ''' This starts another copy of the program by the full, quoted path of its own exe beside this
+    ''' one. When the file cannot be found the error is caught and shown.
     ''' Both copies use the same ConvertIT settings, so whichever closes last overwrites the saved
     ''' options.
     ''' </summary>
     Private Sub NewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripButton.Click
         Try
-            Shell("Multimedia Converter.exe", vbMinimizedFocus)
+            Shell("""" & System.IO.Path.Combine(My.Application.Info.DirectoryPath, "Multimedia Converter.exe") & """", vbMinimizedFocus)
         Catch ex As Exception
             MsgBox("An Unknown Error Has Just Occured!", vbCritical, "belnefen")
         End Try
