@@ -104,7 +104,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub ConvertWithNoInputOpensTheFileDialog()
         Program.Ui(Sub() Form.Text1.Text = "")
-        Dim click = Program.ClickLater(Form.Command1)
+        Dim click = Program.ClickLater(AddressOf Form.Command1.PerformClick)
         Assert.True(Program.WaitFor(Function() Program.FileDialog() IsNot Nothing, 10), "the file dialog did not open")
         Program.Ui(Sub() Program.FileDialog().Controls.OfType(Of Button).First(Function(b) b.Text = "Cancel").PerformClick())
         Assert.True(click.AsyncWaitHandle.WaitOne(10000), "the file dialog did not close")
@@ -140,5 +140,48 @@ Public Class Form1Tests
                        about.OKButton.PerformClick()
                        Assert.False(about.Visible)
                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NewWindowStartsASecondCopyOfTheProgram()
+        ' The copy's Form1_Load makes the Media folder again.
+        IO.Directory.Delete(Media, True)
+        Dim click = Program.ClickLater(AddressOf Form.NewToolStripButton.PerformClick)
+        Dim copies = Function() IO.Directory.GetDirectories("/proc").Where(Function(d) IO.File.Exists(d & "/cmdline") AndAlso IO.File.ReadAllText(d & "/cmdline").Contains("Multimedia Converter.exe")).ToList()
+        Try
+            Assert.True(click.AsyncWaitHandle.WaitOne(10000))
+            Assert.Single(copies())
+            Dim deadline = DateTime.Now.AddSeconds(30)
+            Do Until IO.Directory.Exists(Media) OrElse DateTime.Now > deadline
+                Threading.Thread.Sleep(100)
+            Loop
+            Assert.True(IO.Directory.Exists(Media), "the copy did not start")
+        Finally
+            For Each copy In copies()
+                Diagnostics.Process.GetProcessById(CInt(IO.Path.GetFileName(copy))).Kill()
+            Next
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ShopHandsTheShopUrlToTheStandIn()
+        ' An xdg-open that writes down the URL it is handed stands first on PATH.
+        Dim opener = IO.Path.Combine(IO.Path.GetTempPath(), "opener")
+        IO.Directory.CreateDirectory(opener)
+        IO.File.Delete(opener & "/url")
+        IO.File.WriteAllText(opener & "/xdg-open", "#!/bin/sh" & vbLf & "echo ""$1"" > " & opener & "/url" & vbLf)
+        RunningProgram.Run("chmod", "+x " & opener & "/xdg-open")
+        Dim path = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", opener & ":" & path)
+        Try
+            Program.Ui(Sub() Form.ToolStripButton1.PerformClick())
+            Dim deadline = DateTime.Now.AddSeconds(10)
+            Do Until IO.File.Exists(opener & "/url") OrElse DateTime.Now > deadline
+                Threading.Thread.Sleep(100)
+            Loop
+            Assert.Equal("http://cyvaza.com/shop_en.html", IO.File.ReadAllText(opener & "/url").Trim())
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
     End Sub
 End Class

@@ -54,11 +54,11 @@ Public Class RunningProgram
     End Function
 
     ''' <summary>
-    ''' Clicks the button without waiting, as a click that opens a modal dialog would block. The
+    ''' Clicks without waiting, as a click that opens a modal dialog would block. The
     ''' result tells when the click's handler has returned.
     ''' </summary>
-    Friend Function ClickLater(button As Button) As IAsyncResult
-        Return Form.BeginInvoke(New Action(AddressOf button.PerformClick))
+    Friend Function ClickLater(click As Action) As IAsyncResult
+        Return Form.BeginInvoke(click)
     End Function
 
     ''' <summary>The file dialog of Command2 while it is open, else Nothing.</summary>
@@ -68,7 +68,7 @@ Public Class RunningProgram
 
     ''' <summary>Picks the file through the file dialog that "..." opens.</summary>
     Friend Sub Pick(file As String)
-        Dim click = ClickLater(Form.Command2)
+        Dim click = ClickLater(AddressOf Form.Command2.PerformClick)
         Assert.True(WaitFor(Function() FileDialog() IsNot Nothing, 10), "the file dialog did not open")
         Ui(Sub()
                Dim dialog = FileDialog()
