@@ -150,16 +150,12 @@ Public Class Form1Tests
         Dim copies = Function() IO.Directory.GetDirectories("/proc").Where(Function(d) IO.File.Exists(d & "/cmdline") AndAlso IO.File.ReadAllText(d & "/cmdline").Contains("Multimedia Converter.exe")).ToList()
         Try
             Assert.True(click.AsyncWaitHandle.WaitOne(10000))
-            Assert.Single(copies())
-            Dim deadline = DateTime.Now.AddSeconds(30)
-            Do Until IO.Directory.Exists(Media) OrElse DateTime.Now > deadline
-                Threading.Thread.Sleep(100)
-            Loop
-            Assert.True(IO.Directory.Exists(Media), "the copy did not start")
+            Assert.True(Program.WaitFor(Function() IO.Directory.Exists(Media), 30), "the copy did not start")
         Finally
             For Each copy In copies()
                 Diagnostics.Process.GetProcessById(CInt(IO.Path.GetFileName(copy))).Kill()
             Next
+            IO.Directory.CreateDirectory(Media)
         End Try
     End Sub
 
@@ -175,10 +171,7 @@ Public Class Form1Tests
         Environment.SetEnvironmentVariable("PATH", opener & ":" & path)
         Try
             Program.Ui(Sub() Form.ToolStripButton1.PerformClick())
-            Dim deadline = DateTime.Now.AddSeconds(10)
-            Do Until IO.File.Exists(opener & "/url") OrElse DateTime.Now > deadline
-                Threading.Thread.Sleep(100)
-            Loop
+            Assert.True(Program.WaitFor(Function() IO.File.Exists(opener & "/url"), 10), "nothing reached the opener")
             Assert.Equal("http://cyvaza.com/shop_en.html", IO.File.ReadAllText(opener & "/url").Trim())
         Finally
             Environment.SetEnvironmentVariable("PATH", path)

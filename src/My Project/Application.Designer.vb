@@ -1,13 +1,9 @@
-Option Strict On
-Option Explicit On
-
 Namespace My
 
-    'NOTE: This file is auto-generated; do not modify it directly.  To make changes,
-    ' or if you encounter build errors in this file, go to the Project Designer
-    ' (go to Project Properties or double-click the My Project node in
-    ' Solution Explorer), and make changes on the Application tab.
-    '
+    ''' <summary>
+    ''' The application framework's settings. Form1 is the main form, made as its default
+    ''' instance, and the program ends when it closes.
+    ''' </summary>
     Partial Friend Class MyApplication
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
