@@ -13,7 +13,7 @@ Friend Class AVC
     Private Declare Function ProcessFirst Lib "kernel32.dll" Alias "Process32First" (ByVal hSnapshot As Integer, ByRef uProcess As PROCESSENTRY32) As Integer
     Private Declare Function ProcessNext Lib "kernel32.dll" Alias "Process32Next" (ByVal hSnapshot As Integer, ByRef uProcess As PROCESSENTRY32) As Integer
     Private Declare Function CreatePipe Lib "kernel32" (ByRef phReadPipe As Integer, ByRef phWritePipe As Integer, ByRef lpPipeAttributes As SECURITY_ATTRIBUTES, ByVal nSize As Integer) As Integer
-    Private Declare Function ReadFile Lib "kernel32" (ByVal hFile As Integer, ByVal lpBuffer As String, ByVal nNumberOfBytesToRead As Integer, ByRef lpNumberOfBytesRead As Integer, ByVal lpOverlapped As Long) As Integer
+    Private Declare Function ReadFile Lib "kernel32" (ByVal hFile As Integer, ByVal lpBuffer As String, ByVal nNumberOfBytesToRead As Integer, ByRef lpNumberOfBytesRead As Integer, ByVal lpOverlapped As Integer) As Integer
     Private Declare Function GetShortPathName Lib "kernel32" Alias "GetShortPathNameA" (ByVal lpszLongPath As String, ByVal lpszShortPath As String, ByVal cchBuffer As Integer) As Integer
     Private Declare Function CreateProcessA Lib "kernel32" (ByVal lpApplicationName As Integer, ByVal lpCommandLine As String, ByRef lpProcessAttributes As SECURITY_ATTRIBUTES, ByRef lpThreadAttributes As SECURITY_ATTRIBUTES, ByVal bInheritHandles As Integer, ByVal dwCreationFlags As Integer, ByVal lpEnvironment As Integer, ByVal lpCurrentDirectory As Integer, ByRef lpStartupInfo As STARTUPINFO, ByRef lpProcessInformation As PROCESS_INFORMATION) As Integer
     Private Declare Function CloseHandle Lib "kernel32" (ByVal hHandle As Integer) As Integer
@@ -22,8 +22,8 @@ Friend Class AVC
     Event Converting()
     Event Complete()
     ''' <summary>
-    ''' Raised only for a missing source, destination or tool. A failed pipe or process start ends
-    ''' ConvertAV without any event.
+    ''' Raised for a missing source, destination or tool, and for a tool that fails to start. A
+    ''' failed pipe ends ConvertAV without any event.
     ''' </summary>
     Event ErrorEvent(ByRef ErrorMessage As String)
 
@@ -277,9 +277,8 @@ Friend Class AVC
             retval = ProcessNext(hSnapshot, uProcess)
         Loop
 
-        CloseHandle(hSnapshot)
-
 ErrorHandler:
+        CloseHandle(hSnapshot)
         rProcessFound = False
     End Sub
 
@@ -323,7 +322,12 @@ ErrorHandler:
         ' bInheritHandles = 1 lets the child inherit the pipe's write end. &H20 is
         ' NORMAL_PRIORITY_CLASS.
         rtncode = CreateProcessA(0, mCommand, SecurityAtt, SecurityAtt, 1, &H20, 0, 0, StartInfo, ProcessInfo)
-        If rtncode <> 1 Then Exit Sub 'error occured
+        If rtncode <> 1 Then 'error occured
+            CloseHandle(ReadHandle)
+            CloseHandle(WriteHandle)
+            RaiseEvent ErrorEvent("Unable to start avformat.dll")
+            Exit Sub
+        End If
 
         ' The parent must close its copy of the write end. Otherwise the pipe stays open after the
         ' tool exits, and ReadFile in the timer never returns zero, so Complete would never be
@@ -384,6 +388,30 @@ ErrorHandler:
         Else
             ConvertAV(mCommand)
         End If
+
+        ' Every option is cleared once the command line is built, whether or not the tool starts,
+        ' so callers must set all options again before the next ConvertMedia.
+        cSourceFile = ""
+        cDestFile = ""
+        cVideoBitrate = ""
+        cVideoFrameRate = ""
+        cVideoSize = ""
+        cVideoCodec = ""
+        cVideoFourCCTag = ""
+        cVideoAspectRatio = ""
+        cForceFormat = ""
+        cRateControlBuffer = ""
+        cGroupOfPictureSize = ""
+        cVideoQuantiserScale = ""
+        cVideoBitrateTolerance = ""
+        cMaxVideoBitrate = ""
+        cAudioCodec = ""
+        cAudioFourCCTag = ""
+        cAudioBitrate = ""
+        cAudioSamples = ""
+        cAudioChannels = ""
+        cDeInterlace = False
+        cSameQuality = False
     End Sub
 
     Public Sub New()
@@ -410,30 +438,6 @@ ErrorHandler:
             CloseHandle(ReadHandle)
 
             Timer1.Enabled = False
-
-            ' Every option is cleared after each run, so callers must set all options again before
-            ' the next ConvertMedia.
-            cSourceFile = ""
-            cDestFile = ""
-            cVideoBitrate = ""
-            cVideoFrameRate = ""
-            cVideoSize = ""
-            cVideoCodec = ""
-            cVideoFourCCTag = ""
-            cVideoAspectRatio = ""
-            cForceFormat = ""
-            cRateControlBuffer = ""
-            cGroupOfPictureSize = ""
-            cVideoQuantiserScale = ""
-            cVideoBitrateTolerance = ""
-            cMaxVideoBitrate = ""
-            cAudioCodec = ""
-            cAudioFourCCTag = ""
-            cAudioBitrate = ""
-            cAudioSamples = ""
-            cAudioChannels = ""
-            cDeInterlace = False
-            cSameQuality = False
 
             RaiseEvent Complete()
         End If

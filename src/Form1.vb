@@ -62,7 +62,7 @@ Friend Class Form1
                 AVC1.AudioCodec = "pcm_s16le"
                 AVC1.AudioChannels = "2"
                 AVC1.AudioBitrate = "128"
-                AVC1.AudioSamples = "41000"
+                AVC1.AudioSamples = "44100"
             Case "MP3 Sound (MP3)"
                 ExtentionName = ".mp3"
                 AVC1.ForceFormat = "mp3"

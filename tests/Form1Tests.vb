@@ -27,7 +27,7 @@ Public Class Form1Tests
                        Assert.False(Form.Command1.Enabled Or Form.Command2.Enabled)
                        Assert.True(Form.Command3.Visible)
                    End Sub)
-        Assert.True(Program.WaitFor(Function() Form.Label9.Text = "Done", 60), "the conversion did not end")
+        Assert.True(Program.WaitFor(Function() Form.Command1.Enabled AndAlso Form.Label9.Text = "Done", 60), "the conversion did not end")
         Program.Ui(Sub() AssertButtonsAreBack())
     End Sub
 
@@ -55,6 +55,8 @@ Public Class Form1Tests
         Dim output = IO.Path.Combine(Media, "clip2.avi")
         IO.File.Delete(output)
         Program.Pick(RunningProgram.MakeClip(2))
+        Convert("WAVE Sound (WAV)")
+        Assert.Equal("pcm_s16le,44100,2", Probe(IO.Path.Combine(Media, "clip2.wav"), "stream=codec_name,sample_rate,channels"))
         Convert("AVI (MPEG4-XviD-Best Quality)")
         Assert.Equal("mpeg4,xvid,320,240", Probe(output, "stream=codec_name,codec_tag_string,width,height -select_streams v"))
     End Sub
@@ -118,7 +120,7 @@ Public Class Form1Tests
         IO.File.Move(transcoder, transcoder & ".away")
         Try
             Program.Ui(Sub()
-                           Form.Combo1.SelectedItem = "MP3 Sound (MP3)"
+                           Form.Combo1.SelectedItem = "WAVE Sound (WAV)"
                            Form.Command1.PerformClick()
                            Assert.Equal("Unable to locate avformat.dll", Form.Label9.Text)
                            AssertButtonsAreBack()
@@ -126,6 +128,9 @@ Public Class Form1Tests
         Finally
             IO.File.Move(transcoder & ".away", transcoder)
         End Try
+        ' The next preset gets none of the options that the failed one set.
+        Convert("AVI (MPEG4-XviD-Best Quality)")
+        Assert.Equal("avi", Probe(IO.Path.Combine(Media, "clip2.avi"), "format=format_name"))
     End Sub
 
     <Fact>

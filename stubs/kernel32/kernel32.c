@@ -143,7 +143,7 @@ int CreateProcessA(int applicationName, const char *commandLine, SECURITY_ATTRIB
     return 1;
 }
 
-int ReadFile(int file, char *buffer, int count, int *read_count, int64_t overlapped) {
+int ReadFile(int file, char *buffer, int count, int *read_count, int overlapped) {
     handle *h = get(file, FD);
     (void)overlapped;
     *read_count = 0;
