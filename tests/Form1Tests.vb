@@ -53,10 +53,12 @@ Public Class Form1Tests
     <Fact>
     Public Sub ConvertWithAPresetWritesTheOutputWithThePresetsOptions()
         Dim output = IO.Path.Combine(Media, "clip2.avi")
+        Dim wave = IO.Path.Combine(Media, "clip2.wav")
         IO.File.Delete(output)
+        IO.File.Delete(wave)
         Program.Pick(RunningProgram.MakeClip(2))
         Convert("WAVE Sound (WAV)")
-        Assert.Equal("pcm_s16le,44100,2", Probe(IO.Path.Combine(Media, "clip2.wav"), "stream=codec_name,sample_rate,channels"))
+        Assert.Equal("pcm_s16le,44100,2", Probe(wave, "stream=codec_name,sample_rate,channels"))
         Convert("AVI (MPEG4-XviD-Best Quality)")
         Assert.Equal("mpeg4,xvid,320,240", Probe(output, "stream=codec_name,codec_tag_string,width,height -select_streams v"))
     End Sub
@@ -129,6 +131,7 @@ Public Class Form1Tests
             IO.File.Move(transcoder & ".away", transcoder)
         End Try
         ' The next preset gets none of the options that the failed one set.
+        IO.File.Delete(IO.Path.Combine(Media, "clip2.avi"))
         Convert("AVI (MPEG4-XviD-Best Quality)")
         Assert.Equal("avi", Probe(IO.Path.Combine(Media, "clip2.avi"), "format=format_name"))
     End Sub
