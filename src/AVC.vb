@@ -242,17 +242,16 @@ Friend Class AVC
         On Error GoTo ErrorHandler
 
         Dim nProcess As Short
-        Dim Appcount As Short
+        Dim AppCount As Short
         Dim retval As Integer
 
         Dim rProcessFound As Boolean
         Dim hSnapshot As Integer
         Dim szExename As String
         Dim myProcess As Integer
-        Dim AppKill As Boolean
 
         Const TH32CS_SNAPPROCESS As Integer = &H2
-        appCount = 0
+        AppCount = 0
         ' Process32First requires dwSize to be set before the first call.
         uProcess.dwSize = Len(uProcess)
         hSnapshot = CreateToolhelpSnapshot(TH32CS_SNAPPROCESS, 0)
@@ -267,10 +266,10 @@ Friend Class AVC
             ' ends with myName is ended, not only the one this instance started.
             If Right(szExename, Len(myName)) = LCase(myName) Then
                 rProcessFound = True
-                appCount = appCount + 1
+                AppCount = AppCount + 1
                 ' Access 1 is PROCESS_TERMINATE, the only right TerminateProcess needs.
                 myProcess = OpenProcess(1, -1, uProcess.th32ProcessID)
-                AppKill = CBool(TerminateProcess(myProcess, 0))
+                TerminateProcess(myProcess, 0)
                 CloseHandle(myProcess)
             End If
 
