@@ -423,13 +423,13 @@ ErrorHandler:
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
         On Error Resume Next
         Dim buff As New String(vbNullChar, 256)
-        Dim BytesWritten As Integer
+        Dim BytesRead As Integer
         Dim readResult As Integer
 
         ' ReadFile waits until the tool writes output or the pipe closes. Up to 256 characters are
         ' read and thrown away, so the pipe only serves to detect the end. A zero result is taken
         ' as the end of the conversion, whatever the cause.
-        readResult = ReadFile(ReadHandle, buff, 256, BytesWritten, 0&)
+        readResult = ReadFile(ReadHandle, buff, 256, BytesRead, 0)
         RaiseEvent Converting()
         If readResult = 0 Then
             CloseHandle(ProcessInfo.hProcess)
