@@ -49,7 +49,7 @@ Friend Class Form1
     Private Sub ConvertFLV(ByRef FormatType As String)
         On Error Resume Next
         Dim ExtentionName As String = ""
-        Dim AViFile As String = ""
+        Dim OutputFile As String = ""
         ' Cases match Combo1's display text exactly, so each label here must be spelled the same
         ' as its item in LoadCombos. A restored Op1 value that matches no case ends in the Case
         ' Else message. Each case assigns only some AVC1 properties. AVC1 is created once in
@@ -332,14 +332,14 @@ Friend Class Form1
         ' adding the preset's extension, so the input is expected to end in a dot and three
         ' letters. For example, "C:\Clips\movie.flv" with the ".avi" preset gives
         ' "C:\Clips\movie.avi".
-        AViFile = Mid(CD1Open.FileName, 1, Len(CD1Open.FileName) - 4) & ExtentionName
+        OutputFile = Mid(CD1Open.FileName, 1, Len(CD1Open.FileName) - 4) & ExtentionName
         AVC1.SourceFile = Text1.Text
         ' Only the file name after the last backslash or slash is kept and appended to Text2 with
         ' no separator added, so Text2 must end in a backslash, as the default set in Form1_Load
         ' does. For example, "C:\App\Media\" plus "movie.avi" gives "C:\App\Media\movie.avi". The
         ' name comes from CD1Open.FileName while the source comes from Text1; they agree because
         ' Command2_Click sets both from the same dialog.
-        AVC1.DestFile = Text2.Text & Mid(AViFile, InStrRev(Replace(AViFile, "/", "\"), "\") + 1)
+        AVC1.DestFile = Text2.Text & Mid(OutputFile, InStrRev(Replace(OutputFile, "/", "\"), "\") + 1)
         AVC1.ConvertMedia(True)
     End Sub
     Private Sub Command2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command2.Click
