@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' The jobs of the main window, driven through the controls of the Form1 that the program's
+''' What the main window does, driven through the controls of the Form1 that the program's
 ''' application framework made.
 ''' </summary>
 Public Class Form1Tests
