@@ -324,7 +324,7 @@ ErrorHandler:
         If rtncode <> 1 Then 'error occured
             CloseHandle(ReadHandle)
             CloseHandle(WriteHandle)
-            RaiseEvent ErrorEvent("Unable to start avformat.dll")
+            RaiseEvent ErrorEvent("Unable to start " & AVCLIB)
             Exit Sub
         End If
 
